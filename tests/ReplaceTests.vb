@@ -57,8 +57,9 @@ Public Class ReplaceTests
   Public Sub SearchModesAndCase(ByVal SearchMode As Integer, ByVal CaseSensitive As Boolean, ByVal Search As String, ByVal Changed As String)
     Dim Said As List(Of String) = Run(LoadPlugin(), Source.Contact, "TBLCONTACT.CONTACT", Search, "X", SearchMode, All:=True, CaseSensitive:=CaseSensitive)
     Dim Rows() As String = Stored("TBLCONTACT", "CONTACT")
-    Assert.Equal(Changed, String.Join(",", Enumerable.Range(0, Rows.Length).Where(Function(i) Rows(i) = "X")))
-    Assert.Equal({"Fertig. (" & Changed.Split(","c).Count(Function(i) i <> "") & " Änderungen)"}, Said)
+    Dim Replaced As List(Of Integer) = Enumerable.Range(0, Rows.Length).Where(Function(i) Rows(i) = "X").ToList()
+    Assert.Equal(Changed, String.Join(",", Replaced))
+    Assert.Equal({"Fertig. (" & Replaced.Count & " Änderungen)"}, Said)
   End Sub
 
   <Theory>
