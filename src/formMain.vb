@@ -246,11 +246,12 @@ Public Class formMain
 					If optAll.Checked Then
 						Companies = AM.AppFramework.Companies.GetCompanies(Nothing)
 					Else
-						' If reading the current lookup throws or yields nothing, every
-						' company is processed instead.
+						' If the current lookup yields nothing, every company is processed
+						' instead. An error reading it stops the run.
 						Try
 							Companies = AM.AppState.CurrentCompanyList
 						Catch ex As Exception
+							Throw
 						End Try
 						If Companies Is Nothing Then
 							Companies = AM.AppFramework.Companies.GetCompanies(Nothing)
@@ -338,6 +339,7 @@ Public Class formMain
 						Try
 							Opps = AM.AppState.CurrentOpportunities
 						Catch ex As Exception
+							Throw
 						End Try
 						If Opps Is Nothing Then
 							Opps = AM.AppFramework.Opportunities.GetOpportunities(Nothing)
@@ -427,6 +429,7 @@ Public Class formMain
 						Try
 							Groups = AM.AppState.CurrentGroupList
 						Catch ex As Exception
+							Throw
 						End Try
 						If Groups Is Nothing Then
 							Groups = AM.AppFramework.Groups.GetGroups(Nothing)
@@ -560,7 +563,7 @@ Public Class formMain
 			If CompareValue.EndsWith(textSearch) Then Changed = True
 		ElseIf optSearchParam5.Checked Then
 			'nicht überprüfen, immer ändern
-			iStartPos = 0
+			iStartPos = CompareValue.IndexOf(textSearch)
 			Changed = True
 		ElseIf optSearchParam6.Checked Then
 			'Feldwert enthält nicht
@@ -618,9 +621,9 @@ Public Class formMain
 
 		ElseIf optReplaceParam4.Checked Then
 			'Hinter Suchstring einfügen
-			If iStartPos + textSearch.Length <> Value.Length Then
+			If iStartPos > -1 AndAlso iStartPos + textSearch.Length <> Value.Length Then
 				' The insert point is just after the matched text. If the match reaches the
-				' end of the value, the text is simply appended.
+				' end of the value, or the value lacks the search text, the text is appended.
 				ReplaceValue = Value.Substring(0, iStartPos + textSearch.Length) & textReplace & Value.Substring(iStartPos + textSearch.Length)
 			Else
 				ReplaceValue = Value & textReplace
@@ -634,10 +637,13 @@ Public Class formMain
 			'Suchwert ersetzen
 			If iStartPos > 0 Then
 				ReplaceValue = Value.Substring(0, iStartPos) & textReplace & Value.Substring(iStartPos + textSearch.Length)
-			Else
+			ElseIf iStartPos = 0 Then
 				' A match at position 0 cuts off the search text from the front. For example,
 				' "Mr Smith" with search "Mr" and replacement "Herr" gives "Herr Smith".
 				ReplaceValue = textReplace & Value.Substring(textSearch.Length)
+			Else
+				' The value lacks the search text, so there is nothing to replace.
+				ReplaceValue = Value
 			End If
 
 		ElseIf optReplaceParam7.Checked Then

@@ -11,9 +11,10 @@ Friend Module Host
 
   Public DataFile As String
 
-  Function LoadPlugin(Optional ByVal Major As Integer = 12) As ActManager
+  Function LoadPlugin(Optional ByVal Major As Integer = 12, Optional ByVal CompanyLookup As String = Nothing) As ActManager
     DataFile = Path.GetTempFileName()
     File.Copy(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "ActDatabase.xml"), DataFile, True)
+    If CompanyLookup IsNot Nothing Then File.WriteAllText(DataFile, File.ReadAllText(DataFile).Replace("name=""TBLCOMPANY""", "name=""TBLCOMPANY"" msprop:Lookup=""" & CompanyLookup & """"))
     Dim Plugin As New ActManager
     CType(Plugin, Act.UI.IPlugin).OnLoad(New Act.UI.ActApplication(New Act.Framework.ActFramework(DataFile), New Version(Major, 0)))
     Return Plugin

@@ -72,6 +72,8 @@ Public Class ReplaceTests
   <InlineData("CONTACT", 2, "alb", 5, 0, "X")>
   <InlineData("CONTACT", 2, "alb", 6, 0, "Anna Xers")>
   <InlineData("CONTACT", 3, "anna", 6, 0, "X Albers")>
+  <InlineData("CONTACT", 5, "bers", 6, 0, "Anna AlX")>
+  <InlineData("CONTACT", 6, "r", 4, 4, "Eva EngelX")>
   <InlineData("CONTACT", 2, "alb", 7, 0, "Anna Albers;X")>
   <InlineData("USER1", 1, "", 7, 3, "X")>
   <InlineData("CONTACT", 1, "dieter dorn", 8, 3, "Dieter Dorn")>
@@ -122,6 +124,10 @@ Public Class ReplaceTests
     Assert.Equal({"Wert 'Kundin' konnte nicht geschrieben werden.", "Wert 'Lieferant' konnte nicht geschrieben werden.", "Fertig. (3 Änderungen)"},
                  Run(Plugin, Source.Contact, "TBLCONTACT.ZIP", "1011", "[$TBLCONTACT.USER1$]", 3))
     Assert.Equal({"10115", "10117", "20095", ""}, Stored("TBLCONTACT", "ZIP").Take(4))
+
+    ' A current lookup that can't be read stops the run before any record is written.
+    Assert.StartsWith("Fehler - ", Assert.Single(Run(LoadPlugin(CompanyLookup:="NOPE = 1"), Source.Company, "TBLCOMPANY.CITY", "Berlin", "X")))
+    Assert.Equal({"Berlin", "Berlin", "Hamburg"}, Stored("TBLCOMPANY", "CITY"))
   End Sub
 
 End Class
