@@ -436,7 +436,7 @@ Public Class formMain
 						End If
 					End If
 					ProgBar.Maximum = Groups.Count
-					Dim Refresher As Integer = CInt(ProgBar.Maximum \ 100)
+					Dim Refresher As Integer = ProgBar.Maximum \ 100
 					If Refresher = 0 Then Refresher = 1
 
 					Dim GFD As Act.Framework.Groups.GroupFieldDescriptor
